@@ -2,8 +2,6 @@ Imports System.IO
 Imports System.Net.Mail
 Imports Xunit
 
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 Public Class EmailerTests
     Private Shared Function NewEmailer(password As String) As Emailer
         Return New Emailer With {.FromAddress = "app@example.com", .FromName = "Billing App",

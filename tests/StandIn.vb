@@ -1,4 +1,8 @@
 Imports System.IO
+Imports Xunit
+
+' The tests share the stand-in's mail folder and the process's MONO_EVENTLOG_TYPE, so they run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
 ''' The SMTP stand-in (stubs/smtp_server.py) that the README's test command starts, and the mails it keeps.
