@@ -37,17 +37,20 @@ Public Class Form1
     ''' the ExceptionHandler object is not being garbage collected</remarks>
     Private Sub HandleEx(ex As Exception) Handles eh.ApplicationException
         'Send email with exception
-        With New Emailer() With {.FromAddress = tbFromAddress.Text,
-                                 .FromName = tbFromName.Text,
-                                 .ToAddress = tbToAddress.Text,
-                                 .ToName = tbToName.Text,
-                                 .Host = tbSMTPHost.Text,
-                                 .Port = CInt(tbPort.Text),
-                                 .Password = tbPass.Text}
-                    ' Settings are read when the error is handled; an empty or non-numeric port
-                    ' makes CInt throw before this send.
-                    .SendException(ex)
-                End With
+        ' Settings are read when the error is handled; with an empty or non-numeric port no mail
+        ' can be sent, so none is tried and the user is still warned.
+        Dim port As Integer
+        If Integer.TryParse(tbPort.Text, port) Then
+            With New Emailer() With {.FromAddress = tbFromAddress.Text,
+                                     .FromName = tbFromName.Text,
+                                     .ToAddress = tbToAddress.Text,
+                                     .ToName = tbToName.Text,
+                                     .Host = tbSMTPHost.Text,
+                                     .Port = port,
+                                     .Password = tbPass.Text}
+                        .SendException(ex)
+                    End With
+        End If
 
         'Warn user
         MessageBox.Show("An unhandled exception has occured and the application will now close.",
