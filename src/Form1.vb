@@ -33,7 +33,7 @@ Public Class Form1
     ''' App 'ApplicationException' event handler
     ''' </summary>
     ''' <param name="ex">Application level exception</param>
-    ''' <remarks>This event will only occur after <typeparamref name="Initialize"/> has been called and 
+    ''' <remarks>This event will only occur after <see cref="ExceptionHandler.Initialize"/> has been called and 
     ''' the ExceptionHandler object is not being garbage collected</remarks>
     Private Sub HandleEx(ex As Exception) Handles eh.ApplicationException
         'Send email with exception
